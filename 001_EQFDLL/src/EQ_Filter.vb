@@ -16,8 +16,8 @@ Public Class EQ_Filter
         CantOpenInputFile = -1
         CantOpenOutputFile = -2
         CantOpenLeftFilter = -3
-        CantOpenRightFilter = -4
-        WrongSizeLeftFilter = -5
+        WrongSizeLeftFilter = -4
+        CantOpenRightFilter = -5
         WrongSizeRightFilter = -6
     End Enum
 
@@ -156,7 +156,7 @@ Public Class EQ_Filter
         Else
             ' Low-pass at the new Nyquist before downsampling, as a fraction of the 44100 Hz rate.
             ' For example, 22050 Hz gives 22050 / 44100 / 2 = 0.25.
-            Dim lpf = DesignFilter.FirWinLp(101, CDbl(newSampleRate) / filterSampleRate / 2, WindowTypes.Blackman)
+            Dim lpf = DesignFilter.FirWinLp(101, CDbl(newSampleRate) / filterSampleRate / 2, WindowType.Blackman)
             Dim x = ToFloatArray(h)
             Dim fr = New FirFilter(lpf)
             Dim fr2 = fr.ApplyTo(New DiscreteSignal(filterSampleRate, x))

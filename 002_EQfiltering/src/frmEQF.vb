@@ -4,15 +4,6 @@ Imports System.IO
 
 Public Class frmEQF
 
-    ''' <summary>
-    ''' Returns 0 on success; the caller treats any other value as failure and maps -1 to -6 to
-    ''' messages. The last argument is the cbxMonoInputTo index as it stands.
-    ''' </summary>
-    Private Declare Function EQ_Filter Lib "EQ_Filtering.dll" _
-    (ByVal strInputFileName As String, ByVal strOutputFileName As String, _
-    ByVal strLeftFilter As String, ByVal strRightFilter As String, _
-    ByVal intMonoOutMode As Integer) As Integer
-
     <System.Runtime.InteropServices.DllImport("user32.dll", _
      CharSet:=System.Runtime.InteropServices.CharSet.Unicode, SetLastError:=True, CallingConvention:=System.Runtime.InteropServices.CallingConvention.StdCall)> _
      Public Shared Function SetForegroundWindow(ByVal handle As IntPtr) _
@@ -43,9 +34,9 @@ Public Class frmEQF
             'Save path
             My.Settings.LeftFilter = lblLeftEQF.Text
             'Save Directory
-            NewDir = lblLeftEQF.Text.LastIndexOf("\")
-            ' Keeps the trailing backslash: "C:\Filters\L.bin" gives "C:\Filters\". With no
-            ' backslash the index is -1 and the result is "".
+            NewDir = lblLeftEQF.Text.LastIndexOf(Path.DirectorySeparatorChar)
+            ' Keeps the trailing separator: "C:\Filters\L.bin" gives "C:\Filters\". With no
+            ' separator the index is -1 and the result is "".
             My.Settings.LeftFiltDirectory = lblLeftEQF.Text.Substring(0, NewDir + 1)
         End If
     End Sub
@@ -73,7 +64,7 @@ Public Class frmEQF
             'Save path
             My.Settings.RightFilt = lblRightEQF.Text
             'Save Directory
-            NewDirTwo = lblRightEQF.Text.LastIndexOf("\")
+            NewDirTwo = lblRightEQF.Text.LastIndexOf(Path.DirectorySeparatorChar)
             My.Settings.RightFiltDirectory = lblRightEQF.Text.Substring(0, NewDirTwo + 1)
 
         End If
@@ -112,7 +103,7 @@ Public Class frmEQF
             Next
 
             'Deterime what the most recent file directory used was and store so dialog will start there next time to be more consistent for the user
-            iGetFolder = strInputFileName.LastIndexOf("\")
+            iGetFolder = strInputFileName.LastIndexOf(Path.DirectorySeparatorChar)
             ' Only the last selected file's folder is stored. The loop always sets it, because OK
             ' means at least one file was chosen.
             My.Settings.AddFilesDirectory = strInputFileName.Substring(0, iGetFolder + 1)
@@ -124,13 +115,13 @@ Public Class frmEQF
     Private Sub btnRemove_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnRemove.Click
         Dim iSelected As Integer
         'REMOVE SELECTED FILES FROM LIST
-        Do While lbxFiles.SelectedIndices.Count > 0
-            ' Always takes the first selected index, since RemoveAt shifts the later indices down.
-            iSelected = lbxFiles.SelectedIndices.Item(0)
+        ' Takes the selected indices from the last, since RemoveAt shifts the later indices down
+        ' and, under Mono, clears the selection.
+        For Each iSelected In lbxFiles.SelectedIndices.Cast(Of Integer).Reverse().ToArray()
             lbxFiles.Items.RemoveAt(iSelected)
             ' Option Strict Off lets the Integer count go straight into Text.
             lblCounter.Text = lbxFiles.Items.Count
-        Loop
+        Next
     End Sub
 
     Private Sub btnClear_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnClear.Click
@@ -259,13 +250,13 @@ Public Class frmEQF
         strModdedFileName = tbxFilenameModfr.Text
         iCounter = 0
         blnReturnWav = False
-        ' Each item must contain a period after its last backslash, as every .wav entry does. The
+        ' Each item must contain a period after its last separator, as every .wav entry does. The
         ' name length below depends on it.
         For Each strFileName In lbxFiles.Items
             blnWriteOutput = True
 
             'Separate file path from file name
-            iFileNameExtPath = strFileName.LastIndexOf("\")
+            iFileNameExtPath = strFileName.LastIndexOf(Path.DirectorySeparatorChar)
             'Determine if file is .wav or something else
             iFileNameExtPeriod = strFileName.LastIndexOf(".")
 
@@ -315,7 +306,9 @@ Public Class frmEQF
             End If
 
             If blnWriteOutput Then
-                iFiltError = EQ_Filter(strFileName, strOutputFileName, strLeftEQFPath, strRightEQFPath, iMonoOutMode)
+                ' The user has agreed to overwrite, and EQ_Filter refuses an existing output.
+                If File.Exists(strOutputFileName) Then File.Delete(strOutputFileName)
+                iFiltError = EQF_DLL.EQ_Filter.EQF(strFileName, strOutputFileName, strLeftEQFPath, strRightEQFPath, iMonoOutMode)
 
                 If iFiltError <> 0 Then
                     Select Case iFiltError

@@ -1,0 +1,3 @@
+Public Class OverwriteDialog
+
+End Class
