@@ -44,13 +44,20 @@ Public Class EQ_Filter
         Dim inputFileStream As FileStream
 
         Try
-            inputFileStream = New FileStream(strInputFileName, FileMode.Open)
+            inputFileStream = New FileStream(strInputFileName, FileMode.Open, FileAccess.Read)
 
         Catch ex As Exception
             Return EQFilterReturnValue.CantOpenInputFile
         End Try
 
-        Dim waveFile = New WaveFile(inputFileStream, True)
+        Dim waveFile As WaveFile
+
+        Try
+            waveFile = New WaveFile(inputFileStream, True)
+        Catch ex As Exception
+            inputFileStream.Close()
+            Return EQFilterReturnValue.CantOpenInputFile
+        End Try
 
         Dim outputFileStream As FileStream
 
@@ -70,6 +77,7 @@ Public Class EQ_Filter
         If fr <> 0 Then
             inputFileStream.Close()
             outputFileStream.Close()
+            File.Delete(strOutputFileName)
 
             If fr = -3 Then
                 Return EQFilterReturnValue.CantOpenLeftFilter
@@ -85,6 +93,7 @@ Public Class EQ_Filter
         If fr <> 0 Then
             inputFileStream.Close()
             outputFileStream.Close()
+            File.Delete(strOutputFileName)
 
             If fr = -3 Then
                 Return EQFilterReturnValue.CantOpenRightFilter
@@ -133,6 +142,14 @@ Public Class EQ_Filter
         Dim lso = fir.ApplyTo(ls, FilteringMethod.Auto)
         Dim rso = firR.ApplyTo(rs, FilteringMethod.Auto)
 
+        ' Clip at full scale: SaveTo wraps a sample at or past +1 around to the other sign.
+        ' 32767 / 32768 is the largest value that every sample size keeps.
+        For Each samples In {lso.Samples, rso.Samples}
+            For i As Integer = 0 To samples.Length - 1
+                samples(i) = Math.Max(-1.0F, Math.Min(32767 / 32768.0F, samples(i)))
+            Next
+        Next
+
         ' Write file
         Dim outFile = New WaveFile({lso, rso}, waveFile.WaveFmt.BitsPerSample)
         outFile.SaveTo(outputFileStream, True)
@@ -162,7 +179,7 @@ Public Class EQ_Filter
             Dim fr2 = fr.ApplyTo(New DiscreteSignal(filterSampleRate, x))
 
             ' Get result
-            Dim tmp(h.Length) As Single
+            Dim tmp(h.Length - 1) As Single
             ' Skips the 50-sample delay of the 101-tap linear-phase low-pass, (101 - 1) / 2, so
             ' the kernel keeps its timing.
             Array.Copy(fr2.Samples, 50, tmp, 0, tmp.Length)
@@ -196,15 +213,19 @@ Public Class EQ_Filter
 
     ''' <summary>
     ''' Fills h from a raw file of 8-byte doubles in machine byte order. h must hold exactly 513
-    ''' values and the file must be exactly 513 * 8 = 4104 bytes; returns -3 or -2 otherwise, and 0
-    ''' on success.
+    ''' values and the file must be exactly 513 * 8 = 4104 bytes; returns -3 or -2 otherwise, -1 when
+    ''' the file can't be read, and 0 on success.
     ''' </summary>
     Public Shared Function readBIN(strFilter As String, ByRef h() As Double) As Integer
         If h.Length <> 513 Then Return -3
 
         Dim bytes As Byte()
 
-        bytes = File.ReadAllBytes(strFilter)
+        Try
+            bytes = File.ReadAllBytes(strFilter)
+        Catch ex As Exception
+            Return -1
+        End Try
 
         If bytes.Length <> h.Length * 8 Then Return -2
 
@@ -214,7 +235,7 @@ Public Class EQ_Filter
     End Function
 
     Private Shared Function ToFloatArray(d() As Double) As Single()
-        Dim tmp(d.Length) As Single
+        Dim tmp(d.Length - 1) As Single
         For i As Integer = 0 To d.Length - 1
             tmp(i) = d(i)
         Next
@@ -222,7 +243,7 @@ Public Class EQ_Filter
     End Function
 
     Private Shared Function ToDoubleArray(d() As Single) As Double()
-        Dim tmp(d.Length) As Double
+        Dim tmp(d.Length - 1) As Double
 
         For i As Integer = 0 To d.Length - 1
             tmp(i) = d(i)

@@ -10,7 +10,7 @@ Public Class frmEQF
      As <System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.Bool)> Boolean
     End Function
     Private Declare Function BringWindowToTop _
-                    Lib "user32" (ByVal hwnd As Long) As Long
+                    Lib "user32" (ByVal hwnd As IntPtr) As Integer
 
     ''' <summary>
     ''' Handles btnLeftEQF despite its name; the Handles clause is what wires it.
@@ -292,6 +292,7 @@ Public Class frmEQF
                     ' file is overwritten. Cancel leaves earlier outputs in place and the progress
                     ' bar where it stands.
                     Dim reply As DialogResult = OverwriteMsg.ShowDialog
+                    OverwriteMsg.Dispose()
                     If reply = Windows.Forms.DialogResult.No Then
                         'Don't write if file exists
                         blnWriteOutput = False

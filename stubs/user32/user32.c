@@ -5,4 +5,4 @@
 
 int SetForegroundWindow(intptr_t handle) { return 1; }
 
-int64_t BringWindowToTop(int64_t hwnd) { return 1; }
+int BringWindowToTop(intptr_t hwnd) { return 1; }

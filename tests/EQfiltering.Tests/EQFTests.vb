@@ -68,6 +68,20 @@ Public Class EQFTests
         Next
     End Sub
 
+    ' A boost past full scale clips there instead of wrapping around to the other sign.
+    <Fact>
+    Public Sub BoostPastFullScaleClips()
+        Dim input = WriteWav(Path.Combine(dir, "in.wav"), 44100, 1)
+        Dim output = Path.Combine(dir, "out.wav")
+
+        EQ_Filter.EQF(input, output, WriteFilter(Path.Combine(dir, "l.bin"), 4.0), WriteFilter(Path.Combine(dir, "r.bin"), 4.0), 0)
+
+        Dim inWav = ReadWav(input), outWav = ReadWav(output)
+        For i As Integer = 0 To 9999
+            Assert.Equal(Math.Max(-1, Math.Min(1, inWav.Signals(0)(i) * 4.0)), outWav.Signals(0)(i), 0.001)
+        Next
+    End Sub
+
     ' Mode 0 feeds a mono file to the left filter only, 1 to the right only, 2 to both.
     <Theory>
     <InlineData(0, True, False)>
