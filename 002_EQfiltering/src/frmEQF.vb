@@ -12,10 +12,7 @@ Public Class frmEQF
     Private Declare Function BringWindowToTop _
                     Lib "user32" (ByVal hwnd As IntPtr) As Integer
 
-    ''' <summary>
-    ''' Handles btnLeftEQF despite its name; the Handles clause is what wires it.
-    ''' </summary>
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLeftEQF.Click
+    Private Sub btnLeftEQF_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLeftEQF.Click
 
         Dim DialogueLeftEQF As New OpenFileDialog()
         Dim NewDir As Integer
@@ -42,10 +39,9 @@ Public Class frmEQF
     End Sub
 
     ''' <summary>
-    ''' Handles btnRightEQF. The setting is named RightFilt, not RightFilter, to match the designer
-    ''' binding.
+    ''' The setting is named RightFilt, not RightFilter, to match the designer binding.
     ''' </summary>
-    Private Sub Button1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRightEQF.Click
+    Private Sub btnRightEQF_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRightEQF.Click
 
         Dim DialogueRightEQF As New OpenFileDialog()
         Dim NewDirTwo As Integer
