@@ -307,19 +307,19 @@ Public Class frmEQF
                 If File.Exists(strOutputFileName) Then File.Delete(strOutputFileName)
                 iFiltError = EQF_DLL.EQ_Filter.EQF(strFileName, strOutputFileName, strLeftEQFPath, strRightEQFPath, iMonoOutMode)
 
-                If iFiltError <> 0 Then
+                If iFiltError <> EQF_DLL.EQ_Filter.EQFilterReturnValue.Success Then
                     Select Case iFiltError
-                        Case -1
+                        Case EQF_DLL.EQ_Filter.EQFilterReturnValue.CantOpenInputFile
                             strMsgFilterError = "ERROR: Cannot open input wav file " + ControlChars.NewLine + strFileName
-                        Case -2
+                        Case EQF_DLL.EQ_Filter.EQFilterReturnValue.CantOpenOutputFile
                             strMsgFilterError = "ERROR: Cannot create output file " + ControlChars.NewLine + strOutputFileName
-                        Case -3
+                        Case EQF_DLL.EQ_Filter.EQFilterReturnValue.CantOpenLeftFilter
                             strMsgFilterError = "ERROR: Cannot open left filter file " + ControlChars.NewLine + strLeftEQFPath
-                        Case -4
+                        Case EQF_DLL.EQ_Filter.EQFilterReturnValue.WrongSizeLeftFilter
                             strMsgFilterError = "ERROR: Left filter file not in proper format " + ControlChars.NewLine + strLeftEQFPath
-                        Case -5
+                        Case EQF_DLL.EQ_Filter.EQFilterReturnValue.CantOpenRightFilter
                             strMsgFilterError = "ERROR: Cannot open right filter file " + ControlChars.NewLine + strRightEQFPath
-                        Case -6
+                        Case EQF_DLL.EQ_Filter.EQFilterReturnValue.WrongSizeRightFilter
                             strMsgFilterError = "ERROR: Right filter file not in proper format " + ControlChars.NewLine + strRightEQFPath
                     End Select
 
