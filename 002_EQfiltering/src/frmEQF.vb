@@ -163,12 +163,8 @@ Public Class frmEQF
         Dim strOutputFileName As String
         ' 0 = Left Only, 1 = Right Only, 2 = Left and Right, in the order of the combo's items.
         Dim iMonoOutMode As Integer = cbxMonoInputTo.SelectedIndex
-        Dim strZeroFilt As String
-        Dim iFilenameModifierOption As Integer = cbxFilenameModfr.SelectedIndex
-        Dim strFilenameModifier As String = tbxFilenameModfr.Text
         Dim strLeftEQFPath As String
         Dim strRightEQFPath As String
-        Dim strStatus As String = lblOutputFolder.Text
         Dim blnWriteOutput As Boolean
         Dim blnReturnWav As Boolean
         Dim iFiltError As Integer = 0
@@ -177,8 +173,6 @@ Public Class frmEQF
         'SPECIFY ZERO FILTER FILE
         strLeftEQFPath = System.Windows.Forms.Application.StartupPath + "\ZeroFilt.bin"
         strRightEQFPath = System.Windows.Forms.Application.StartupPath + "\ZeroFilt.bin"
-
-        strZeroFilt = My.Computer.FileSystem.CurrentDirectory
 
         'PRECONDITIONS
         'Stereo requires one EQF file
