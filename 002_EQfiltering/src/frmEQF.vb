@@ -159,14 +159,14 @@ Public Class frmEQF
         Dim strFilePath As String
         Dim strFileNameOnly As String
         Dim strFileExt As String
-        Dim strModdedFileName As String
+        Dim strFilenameModifier As String
         Dim strOutputFileName As String
         ' 0 = Left Only, 1 = Right Only, 2 = Left and Right, in the order of the combo's items.
         Dim iMonoOutMode As Integer = cbxMonoInputTo.SelectedIndex
         Dim strLeftEQFPath As String
         Dim strRightEQFPath As String
         Dim blnWriteOutput As Boolean
-        Dim blnReturnWav As Boolean
+        Dim blnOverwriteAll As Boolean
         Dim iFiltError As Integer = 0
         Dim OverwriteMsg As OverwriteDialog
 
@@ -215,7 +215,7 @@ Public Class frmEQF
             Exit Sub
         End If
 
-        ' Clearing the text here means strModdedFileName below is empty under "None".
+        ' Clearing the text here means strFilenameModifier below is empty under "None".
         If cbxFilenameModfr.SelectedIndex = 0 Then
             tbxFilenameModfr.Text = ""
         End If
@@ -237,9 +237,9 @@ Public Class frmEQF
 
         'Initialize this way for each new set of selected files
         strMsgFilterError = ""
-        strModdedFileName = tbxFilenameModfr.Text
+        strFilenameModifier = tbxFilenameModfr.Text
         iCounter = 0
-        blnReturnWav = False
+        blnOverwriteAll = False
         ' Each item must contain a period after its last separator, as every .wav entry does. The
         ' name length below depends on it.
         For Each strFileName In lbxFiles.Items
@@ -264,9 +264,9 @@ Public Class frmEQF
             'Determine if file modifier should be prefix or suffix
             If cbxFilenameModfr.SelectedIndex = 1 Then
                 ' Modifier "EQ" gives "EQ_take1" here and "take1_EQ" for the suffix.
-                strFileNameOnly = strModdedFileName + "_" + strFileNameOnly
+                strFileNameOnly = strFilenameModifier + "_" + strFileNameOnly
             ElseIf cbxFilenameModfr.SelectedIndex = 2 Then
-                strFileNameOnly = strFileNameOnly + "_" + strModdedFileName
+                strFileNameOnly = strFileNameOnly + "_" + strFilenameModifier
             End If
 
             'ConcatEnate output File Path, File Name, Extension back together
@@ -274,7 +274,7 @@ Public Class frmEQF
             strOutputFileName = lblOutputFolder.Text + "\" + strFileNameOnly + "." + strFileExt
             If File.Exists(strOutputFileName) Then
 
-                If Not blnReturnWav Then
+                If Not blnOverwriteAll Then
 
                     OverwriteMsg = New OverwriteDialog
                     OverwriteMsg.lblOverwriteText.Text = "This file " + ControlChars.NewLine + "    " + strOutputFileName + ControlChars.NewLine + "already exists." + ControlChars.NewLine + "Overwrite?"
@@ -288,7 +288,7 @@ Public Class frmEQF
                         blnWriteOutput = False
                     ElseIf reply = Windows.Forms.DialogResult.Ignore Then
                         'Don't ask again, overwrite this file and all following ones.
-                        blnReturnWav = True
+                        blnOverwriteAll = True
                     ElseIf reply = Windows.Forms.DialogResult.Cancel Then
                         'Stop entire batch process
                         Exit Sub
