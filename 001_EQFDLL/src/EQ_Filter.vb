@@ -104,24 +104,24 @@ Public Class EQ_Filter
             End If
         End If
 
-        Dim h, h2 As Double()
+        Dim leftKernel, rightKernel As Double()
 
         ' Stereo input, or mode 2, uses both filters. Mono input with mode 0 uses only the left
         ' filter, and any other mode uses only the right. The unused side gets an all-zero kernel,
         ' so that output channel is silent.
         If (intMonoProcMode = 2 Or waveFile.Signals.Count >= 2) Then
             ' The coefficients are for 44100 Hz and are resampled to the recording's own rate.
-            h = GetHResampled(44100, leftH, waveFile.WaveFmt.SamplingRate)
-            h2 = GetHResampled(44100, rightH, waveFile.WaveFmt.SamplingRate)
+            leftKernel = GetHResampled(44100, leftH, waveFile.WaveFmt.SamplingRate)
+            rightKernel = GetHResampled(44100, rightH, waveFile.WaveFmt.SamplingRate)
 
         Else
             If intMonoProcMode = 0 Then
-                h = GetHResampled(44100, leftH, waveFile.WaveFmt.SamplingRate)
-                h2 = New Double(h.Length - 1) {}
+                leftKernel = GetHResampled(44100, leftH, waveFile.WaveFmt.SamplingRate)
+                rightKernel = New Double(leftKernel.Length - 1) {}
 
             Else
-                h2 = GetHResampled(44100, rightH, waveFile.WaveFmt.SamplingRate)
-                h = New Double(h2.Length - 1) {}
+                rightKernel = GetHResampled(44100, rightH, waveFile.WaveFmt.SamplingRate)
+                leftKernel = New Double(rightKernel.Length - 1) {}
             End If
         End If
 
@@ -136,11 +136,11 @@ Public Class EQ_Filter
             rs = waveFile.Signals(0)
         End If
 
-        Dim fir = New FirFilter(h)
-        Dim firR = New FirFilter(h2)
+        Dim leftFir = New FirFilter(leftKernel)
+        Dim rightFir = New FirFilter(rightKernel)
 
-        Dim lso = fir.ApplyTo(ls, FilteringMethod.Auto)
-        Dim rso = firR.ApplyTo(rs, FilteringMethod.Auto)
+        Dim lso = leftFir.ApplyTo(ls, FilteringMethod.Auto)
+        Dim rso = rightFir.ApplyTo(rs, FilteringMethod.Auto)
 
         ' Clip at full scale: SaveTo wraps a sample at or past +1 around to the other sign.
         ' 32767 / 32768 is the largest value that every sample size keeps.
@@ -173,20 +173,19 @@ Public Class EQ_Filter
         Else
             ' Low-pass at the new Nyquist before downsampling, as a fraction of the 44100 Hz rate.
             ' For example, 22050 Hz gives 22050 / 44100 / 2 = 0.25.
-            Dim lpf = DesignFilter.FirWinLp(101, CDbl(newSampleRate) / filterSampleRate / 2, WindowType.Blackman)
-            Dim x = ToFloatArray(h)
-            Dim fr = New FirFilter(lpf)
-            Dim fr2 = fr.ApplyTo(New DiscreteSignal(filterSampleRate, x))
+            Dim lpf = DesignFilter.FirWinLp(101, newSampleRate / filterSampleRate / 2, WindowType.Blackman)
+            Dim lowPass = New FirFilter(lpf)
+            Dim filtered = lowPass.ApplyTo(New DiscreteSignal(filterSampleRate, ToFloatArray(h)))
 
             ' Get result
             Dim tmp(h.Length - 1) As Single
             ' Skips the 50-sample delay of the 101-tap linear-phase low-pass, (101 - 1) / 2, so
             ' the kernel keeps its timing.
-            Array.Copy(fr2.Samples, 50, tmp, 0, tmp.Length)
-            fr2 = New DiscreteSignal(filterSampleRate, tmp)
+            Array.Copy(filtered.Samples, 50, tmp, 0, tmp.Length)
+            filtered = New DiscreteSignal(filterSampleRate, tmp)
 
             ' The same low-pass is passed to Resample as its anti-aliasing filter.
-            hres = ToDoubleArray(Operation.Resample(fr2, newSampleRate, fr).Samples)
+            hres = ToDoubleArray(Operation.Resample(filtered, newSampleRate, lowPass).Samples)
         End If
         Return hres
     End Function
